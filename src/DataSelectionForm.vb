@@ -67,9 +67,10 @@ Public Class DataSelectionForm
         'Creating an instance of BotOperations and getting the segments
         Dim botOperate As New BotOperations
         Try
-            ' The segmenter's return value replaces the estimate. From here on, numberOfTags is
-            ' the count used for the positive array and for totalNumberOfSegments.
-            numberOfTags = botOperate.sourceCodeSegmenter(sourceCode, primarySegments)
+            ' The segmenter returns the index of the last block, so the count is that plus one.
+            ' From here on, numberOfTags is the count used for the positive array and for
+            ' totalNumberOfSegments.
+            numberOfTags = botOperate.sourceCodeSegmenter(sourceCode, primarySegments) + 1
         Catch exR As IndexOutOfRangeException
             MessageBox.Show("We're sorry, but there seems to be an error in the page!" & vbNewLine & "Kindly select another website.", "Woups")
             ' On this error the estimate is kept in numberOfTags, and the indicator stops

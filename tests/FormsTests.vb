@@ -2,6 +2,15 @@
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 Public Class FormsTests
+    Implements IDisposable
+
+    ' Every test ends with no window open, the newest closed first; closing one may show another.
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For closing As Integer = 1 To 10
+            If Application.OpenForms.Count = 0 Then Exit For
+            Application.OpenForms(Application.OpenForms.Count - 1).Close()
+        Next
+    End Sub
 
     <Fact>
     Public Sub StartOpensTheStartWindowWithItsControls()
@@ -39,7 +48,6 @@ Public Class FormsTests
         Assert.False(MyProject.Forms.StartForm.Enabled)
         other.Close()
         Assert.True(MyProject.Forms.StartForm.Enabled)
-        MyProject.Forms.StartForm.Close()
     End Sub
 
     <Fact>
@@ -53,6 +61,25 @@ Public Class FormsTests
     <Fact>
     Public Sub CreditsDisablesTheStartWindowWhileOpen()
         AssertStartDisabledWhileOpen(MyProject.Forms.CreditsForm)
+    End Sub
+
+    Public Const Shop As String = "<html><head><title>Shop</title></head><body>" & vbCrLf &
+        "<div class=""product""><b>Red apple</b><span>1.20</span></div>" & vbCrLf &
+        "<div class=""product""><b>Green pear</b><span>0.90</span></div>" & vbCrLf &
+        "<div class=""product""><b>Banana</b><span>0.50</span></div>" & vbCrLf & "</body></html>" & vbCrLf
+
+    <Fact>
+    Public Sub KeywordSearchListsTheMatchingBlocksInThePopUp()
+        Dim cleaned As String = ""
+        Call New BotOperations().sourceCodeCleaner(Shop, cleaned)
+        MyProject.Forms.StartForm.cleanedSourceCode = cleaned
+        Dim selection As DataSelectionForm = MyProject.Forms.DataSelectionForm
+        selection.Show()
+        selection.txtKeywordExp.Text = "Banana"
+        selection.btnSubmitKeywordExp.PerformClick()
+        Dim rows As DataGridViewRowCollection = MyProject.Forms.DataSelectionPopUpForm.dgvDataList.Rows
+        Assert.Equal(1, rows.Count)
+        Assert.Equal({"banana", "0.50", "", "", ""}, From cell As DataGridViewCell In rows(0).Cells Select CStr(cell.Value))
     End Sub
 
 End Class
