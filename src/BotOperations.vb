@@ -335,6 +335,7 @@ Public Class BotOperations
                     Else
 
                         sheet1.Cells(cptTags + 2, cptColumns) = ""
+                        dataArea = dataArea.Remove(0, 1)
 
                     End If
 
