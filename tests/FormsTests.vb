@@ -79,7 +79,56 @@ Public Class FormsTests
         selection.btnSubmitKeywordExp.PerformClick()
         Dim rows As DataGridViewRowCollection = MyProject.Forms.DataSelectionPopUpForm.dgvDataList.Rows
         Assert.Equal(1, rows.Count)
-        Assert.Equal({"banana", "0.50", "", "", ""}, From cell As DataGridViewCell In rows(0).Cells Select CStr(cell.Value))
+        Assert.Equal({"banana", "0.50", "", "", ""}, Levels(rows(0)))
+    End Sub
+
+    Private Function Levels(ByVal row As DataGridViewRow) As String()
+        Return (From cell As DataGridViewCell In row.Cells Select CStr(cell.Value)).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub SubmitFetchesAndCleansThePageThenOpensDataSelection()
+        Dim page As String = IO.Path.GetTempFileName()
+        IO.File.WriteAllText(page, String.Join(vbLf, "<!DOCTYPE html>", "<html><head>", "<title>T</title><style>p {}</style>",
+                                               "</head>", "", "<body><!-- note -->", "   ", "<script>var a = 1;</script>",
+                                               "<DIV  class=""Box"">" & vbTab & "Hello   <b>World</b> </div>", "</body></html>"))
+        Dim downloaded As String = "kept" & vbCrLf
+        Call New BotOperations().sourceCodeDownloader(New Uri(page).AbsoluteUri, downloaded)
+        Assert.Equal(String.Join(vbCrLf, "kept", "<!DOCTYPE html>", "<html><head>", "<title>T</title><style>p {}</style>", "</head>",
+                                 "<body><!-- note -->", "<script>var a = 1;</script>",
+                                 "<DIV  class=""Box"">" & vbTab & "Hello   <b>World</b> </div>", "</body></html>", ""), downloaded)
+        Dim start As StartForm = MyProject.Forms.StartForm
+        start.Show()
+        start.txtURL.Text = New Uri(page).AbsoluteUri
+        start.btnSubmitPreferences.PerformClick()
+        Assert.Equal(String.Join(vbCrLf, "<div class=""box"">", "helloworld", "</div>", ""), start.cleanedSourceCode)
+        Assert.True(MyProject.Forms.DataSelectionForm.Visible)
+        Assert.False(start.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub BackReturnsToThePreviousWindow()
+        Dim start As StartForm = MyProject.Forms.StartForm
+        start.Show()
+        Dim selection As DataSelectionForm = MyProject.Forms.DataSelectionForm
+        selection.Show()
+        MyProject.Forms.DataSelectionPopUpForm.Show()
+        Assert.False(selection.Enabled)
+        MyProject.Forms.DataSelectionPopUpForm.btnBack.PerformClick()
+        Assert.True(selection.Enabled)
+        selection.btnBack.PerformClick()
+        Assert.True(start.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub PopUpSplitsEachRowIntoFiveLevels()
+        MyProject.Forms.DataSelectionForm.dataFromPositiveSegments = New String(,) {{"a\b\c\d\e\f\"}, {"x\\z\"}, {Nothing}}
+        MyProject.Forms.DataSelectionForm.previewLimit = 3
+        MyProject.Forms.DataSelectionPopUpForm.Show()
+        Dim rows As DataGridViewRowCollection = MyProject.Forms.DataSelectionPopUpForm.dgvDataList.Rows
+        Assert.Equal({"a", "b", "c", "d", "e"}, Levels(rows(0)))
+        Assert.Equal({"x", "", "", "", ""}, Levels(rows(1)))
+        Assert.Equal({"", "", "", "", ""}, Levels(rows(2)))
     End Sub
 
 End Class
