@@ -46,8 +46,8 @@ Public Class htmlCleaners
     End Sub
 
     ''' <summary>
-    ''' Only the tag markers go; text between them stays. A pattern with the trailing group takes
-    ''' any attributes up to the first "&gt;", across CRLF breaks that "." alone would not match.
+    ''' Only the tag markers go; text between them stays. A pattern with [^&gt;]* takes any
+    ''' attributes up to the first "&gt;", across CRLF breaks that "." alone would not match.
     ''' </summary>
     Public Sub removeStandaloneTags(ByRef line As String)
 
@@ -56,23 +56,23 @@ Public Class htmlCleaners
                                                        "<big>", "</big>", _
                                                        "<center>", "</center>", _
                                                        "<em>", "</em>", _
-                                                       "<html((.*?)|(\r\n)*?)*?>", "</html>", _
-                                                       "<font((.*?)|(\r\n)*?)*?>", "</font>", _
-                                                       "<body((.*?)|(\r\n)*?)*?>", "</body>", _
+                                                       "<html[^>]*>", "</html>", _
+                                                       "<font[^>]*>", "</font>", _
+                                                       "<body[^>]*>", "</body>", _
                                                        "<i>", "</i>", _
-                                                       "<img((.*?)|(\r\n)*?)*?>", _
-                                                       "<input((.*?)|(\r\n)*?)*?>", _
-                                                       "<link((.*?)|(\r\n)*?)*?>", _
-                                                       "<meta((.*?)|(\r\n)*?)*?>", _
+                                                       "<img[^>]*>", _
+                                                       "<input[^>]*>", _
+                                                       "<link[^>]*>", _
+                                                       "<meta[^>]*>", _
                                                        "<small>", "</small>", _
                                                        "<strike>", "</strike>", _
                                                        "<strong>", "</strong>", _
                                                        "<u>", "</u>", _
-                                                       "<area((.*?)|(\r\n)*?)*?>", _
+                                                       "<area[^>]*>", _
                                                        "<big>", "</big>", _
                                                        "<sub>", "</sub>", _
                                                        "<sup>", "</sup>", _
-                                                       "<!doctype((.*?)|(\r\n)*?)*?>"}
+                                                       "<!doctype[^>]*>"}
 
         'For each tag of the array: if the standalone tag is found, it is removed
         For Each tag As String In standaloneTags
@@ -86,19 +86,19 @@ Public Class htmlCleaners
     Public Sub removeUselessContainerTags(ByRef line As String)
 
         'Tags with pair are associated to strings in a generic array
-        Dim uselessContainerTags() As String = New String() {"<head((.*?)|(\r\n)*?)*?>((.*?)|(\r\n)*?)*?</head>", _
-                                                             "<embed((.*?)|(\r\n)*?)*?>((.*?)|(\r\n)*?)*?</embed>", _
-                                                             "<noembed((.*?)|(\r\n)*?)*?>((.*?)|(\r\n)*?)*?</noembed>", _
-                                                             "<menu((.*?)|(\r\n)*?)*?>((.*?)|(\r\n)*?)*?</menu>", _
-                                                             "<option((.*?)|(\r\n)*?)*?>((.*?)|(\r\n)*?)*?</option>", _
-                                                             "<title((.*?)|(\r\n)*?)*?>((.*?)|(\r\n)*?)*?</title>", _
-                                                             "<map((.*?)|(\r\n)*?)*?>((.*?)|(\r\n)*?)*?</map>", _
-                                                             "<object((.*?)|(\r\n)*?)*?>((.*?)|(\r\n)*?)*?</object>", _
-                                                             "<script((.*?)|(\r\n)*?)*?>((.*?)|(\r\n)*?)*?</script>", _
-                                                             "<noscript((.*?)|(\r\n)*?)*?>((.*?)|(\r\n)*?)*?</noscript>", _
-                                                             "<select((.*?)|(\r\n)*?)*?>((.*?)|(\r\n)*?)*?</select>", _
-                                                             "<style((.*?)|(\r\n)*?)*?>((.*?)|(\r\n)*?)*?</style>", _
-                                                             "<!--((.*?)|(\r\n)*?)*?-->"}
+        Dim uselessContainerTags() As String = New String() {"<head[^>]*>(.|\r\n)*?</head>", _
+                                                             "<embed[^>]*>(.|\r\n)*?</embed>", _
+                                                             "<noembed[^>]*>(.|\r\n)*?</noembed>", _
+                                                             "<menu[^>]*>(.|\r\n)*?</menu>", _
+                                                             "<option[^>]*>(.|\r\n)*?</option>", _
+                                                             "<title[^>]*>(.|\r\n)*?</title>", _
+                                                             "<map[^>]*>(.|\r\n)*?</map>", _
+                                                             "<object[^>]*>(.|\r\n)*?</object>", _
+                                                             "<script[^>]*>(.|\r\n)*?</script>", _
+                                                             "<noscript[^>]*>(.|\r\n)*?</noscript>", _
+                                                             "<select[^>]*>(.|\r\n)*?</select>", _
+                                                             "<style[^>]*>(.|\r\n)*?</style>", _
+                                                             "<!--(.|\r\n)*?-->"}
 
         'For each tag of the array: if the container tag is found (with pair), it is removed with everything inside
         For Each tag As String In uselessContainerTags

@@ -58,6 +58,9 @@ Public Class BotOperationsTests
         line = "<p>keep</p><head>" & vbCrLf & "<title>t</title>" & vbCrLf & "</head><script>1</script><!-- c" & vbCrLf & "-->end"
         cleaners.removeUselessContainerTags(line)
         Assert.Equal("<p>keep</p>end", line)
+        line = "<select><option>first choice<option>second and last choice of this list</select>"
+        cleaners.removeUselessContainerTags(line)
+        Assert.Equal("", line)
         line = "<div><div></div></div><table><tr><td></td></tr></table>x"
         cleaners.removeEmptyContainerTags(line)
         Assert.Equal("x", line)
