@@ -124,10 +124,11 @@ Public Class BotOperations
                 End If
 
                 ' Only one label is kept per block, checked in the order id, class, title. Group 3
-                ' is the value, and the quotes are stripped next, so id = "nav-1" gives nav-1.
-                If testLine.IndexOf("id") <> -1 Then
+                ' is the value, and the quotes are stripped next, so id = "nav-1" gives nav-1. The
+                ' id attribute follows a space, so "id" inside "grid" or "width" is not taken.
+                If testLine.IndexOf(" id") <> -1 Then
 
-                    expresion = Regex.Match(testLine, "id(.*?)=(.*?)(""[A-Za-z0-9\-_]+""|[A-Za-z0-9\-_]+)")
+                    expresion = Regex.Match(testLine, " id(.*?)=(.*?)(""[A-Za-z0-9\-_]+""|[A-Za-z0-9\-_]+)")
                     segmentArray(nextMatch, 2) = "id"
                     segmentArray(nextMatch, 3) = expresion.Groups(3).Value
                     segmentArray(nextMatch, 3) = Regex.Replace(segmentArray(nextMatch, 3), """", "")
@@ -165,8 +166,9 @@ Public Class BotOperations
             End If
 
             ' The closing test runs after the append, so a closing line stays in the block it
-            ' closes. The opening test at the top puts the opening line in its block as well.
-            If testLine.IndexOf("</table>") <> -1 Or testLine.IndexOf("</div>") <> -1 Or testLine.IndexOf("</ul>") <> -1 Or testLine.IndexOf("</ol>") <> -1 Then
+            ' closes. The opening test at the top puts the opening line in its block as well. A
+            ' closing line with no block open is skipped, so the depth never falls below -1.
+            If cptDepth > -1 And (testLine.IndexOf("</table>") <> -1 Or testLine.IndexOf("</div>") <> -1 Or testLine.IndexOf("</ul>") <> -1 Or testLine.IndexOf("</ol>") <> -1) Then
 
                 cptDepth = cptDepth - 1
 

@@ -85,6 +85,12 @@ Public Class BotOperationsTests
         Assert.Equal({"ul", "title", "list"}, {blocks(2, 1), blocks(2, 2), blocks(2, 3)})
         Assert.Equal(String.Join(vbCrLf, "<table class=""inner"">", "cell", "</table>", ""), blocks(1, 0))
         Assert.Equal("<div class=""x"" id=""outer"">" & vbCrLf & blocks(1, 0) & "</div>" & vbCrLf, blocks(0, 0))
+        ' "id" inside a word is no id label, and a stray closing line does not undo the next block.
+        blocks = Segment(String.Join(vbCrLf, "<div class=""grid"">", "x", "</div>", "</div>", "<ul id=""b"">", "y", "</ul>", ""), lastIndex)
+        Assert.Equal(1, lastIndex)
+        Assert.Equal({"div", "class", "grid"}, {blocks(0, 1), blocks(0, 2), blocks(0, 3)})
+        Assert.Equal({"ul", "id", "b", "<ul id=""b"">" & vbCrLf & "y" & vbCrLf & "</ul>" & vbCrLf},
+                     {blocks(1, 1), blocks(1, 2), blocks(1, 3), blocks(1, 0)})
         Segment("<p>" & vbCrLf & "x" & vbCrLf & "</p>" & vbCrLf, lastIndex)
         Assert.Equal(-1, lastIndex)
     End Sub
