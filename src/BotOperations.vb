@@ -395,9 +395,9 @@ Public Class BotOperations
 
         For cptTags = 0 To numberOfRows - 1
 
-            ' This drops the trailing separator. Each row must be non-empty, since Remove(-1)
-            ' throws on an empty string.
-            dataArea = dataFromSegments(cptTags).Remove(dataFromSegments(cptTags).Length - 1)
+            ' This drops the trailing separator. A block without text gives an empty line.
+            dataArea = dataFromSegments(cptTags)
+            If dataArea <> Nothing Then dataArea = dataArea.Remove(dataArea.Length - 1)
             SW.Write(dataArea & vbCrLf)
         Next
 

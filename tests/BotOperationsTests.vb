@@ -27,8 +27,9 @@ Public Class BotOperationsTests
     <Fact>
     Public Sub TextExportWritesALineABlockWithoutTheLastSeparator()
         Dim file As String = IO.Path.GetTempFileName()
-        bot.writeToTextFile({"red apple\1.20\", "banana\0.50\"}, 2, file)
-        Assert.Equal("red apple\1.20" & vbCrLf & "banana\0.50" & vbCrLf, IO.File.ReadAllText(file))
+        bot.writeToTextFile({"red apple\1.20\", Nothing, "banana\0.50\"}, 3, file)
+        ' A block without text gives an empty line.
+        Assert.Equal("red apple\1.20" & vbCrLf & vbCrLf & "banana\0.50" & vbCrLf, IO.File.ReadAllText(file))
     End Sub
 
     <Fact>
