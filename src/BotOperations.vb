@@ -11,25 +11,28 @@ Public Class BotOperations
 
         testLine = ""
         stream = downloader.OpenRead(URL)
-        reader = New StreamReader(stream)
+        Try
+            reader = New StreamReader(stream)
 
-
-        testLine = reader.ReadLine()
-
-        While Not testLine Is Nothing
-
-            ' Blank lines are dropped and the rest are appended with CRLF to whatever
-            ' primarySourceCode already holds.
-            If Not testLine.Trim().Equals("") Then
-                primarySourceCode = primarySourceCode & testLine & vbCrLf
-
-            End If
 
             testLine = reader.ReadLine()
 
-        End While
+            While Not testLine Is Nothing
 
-        stream.Close()
+                ' Blank lines are dropped and the rest are appended with CRLF to whatever
+                ' primarySourceCode already holds.
+                If Not testLine.Trim().Equals("") Then
+                    primarySourceCode = primarySourceCode & testLine & vbCrLf
+
+                End If
+
+                testLine = reader.ReadLine()
+
+            End While
+
+        Finally
+            stream.Close()
+        End Try
 
     End Sub
     Sub sourceCodeCleaner(ByRef primarySourceCode As String, ByRef editedSourceCode As String)
