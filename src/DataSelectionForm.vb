@@ -79,6 +79,7 @@ Public Class DataSelectionForm
         Catch ex As Exception
             MessageBox.Show("We apologize!" & vbNewLine & "An unexpected error has occured!", "Woups")
             Me.Close()
+            Exit Sub
         End Try
         'Creating the positive segments array
         ReDim positiveSegments(numberOfTags, 4)
@@ -113,6 +114,7 @@ Public Class DataSelectionForm
         Catch ex As Exception
             MessageBox.Show("We apologize!" & vbNewLine & "An unexpected error has occured!", "Woups")
             Me.Close()
+            Exit Sub
         End Try
         requestUserSelection(numberOfPositiveSegments)
 
@@ -155,6 +157,7 @@ Public Class DataSelectionForm
         Catch ex As Exception
             MessageBox.Show("We apologize!" & vbNewLine & "An unexpected error has occured!", "Woups")
             Me.Close()
+            Exit Sub
         End Try
 
         'Checking the StartForm to select the output file type
@@ -164,12 +167,15 @@ Public Class DataSelectionForm
             ' same dataFromFinalSegments.
             outputDataToExcel(finalSegmentsCounter)
         End If
+        ' A failed export has closed this form, so nothing more is done.
+        If Me.IsDisposed Then Exit Sub
 
 
         'Text file
         If StartForm.cbToTxt.Checked = True Then
             outputDataToTextFile(finalSegmentsCounter)
         End If
+        If Me.IsDisposed Then Exit Sub
         ' This message is shown even when either save dialog was cancelled.
         MessageBox.Show("Great!" & vbNewLine & "If you're done, click on Back to go back to the Start page!", "Done?")
     End Sub

@@ -66,6 +66,7 @@ Public Class StartForm
         Catch ex As Exception
             MessageBox.Show("We apologize!" & ControlChars.NewLine & "An unexpected error has occured!", "Woups")
             Me.Close()
+            Exit Sub
         End Try
 
         switchToSelectionForm()

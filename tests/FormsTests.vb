@@ -120,6 +120,43 @@ Public Class FormsTests
         Assert.True(start.Visible)
     End Sub
 
+    ' Accepts each dialog that opens while the action runs, and gives their titles in order.
+    Private Function DialogsDuring(ByVal action As Action) As List(Of String)
+        Dim titles As New List(Of String)
+        Dim closer As New Timer With {.Interval = 200}
+        AddHandler closer.Tick, Sub()
+                                    For Each open As Form In Application.OpenForms
+                                        If open.Modal Then
+                                            titles.Add(open.Text)
+                                            open.AcceptButton.PerformClick()
+                                            Exit For
+                                        End If
+                                    Next
+                                End Sub
+        closer.Start()
+        action()
+        closer.Stop()
+        Return titles
+    End Function
+
+    <Fact>
+    Public Sub FailedSelectionOrExportClosesWithoutReportingSuccess()
+        MyProject.Forms.StartForm.cbToExcel.Checked = False
+        MyProject.Forms.StartForm.cbToTxt.Checked = False
+        Dim selection As DataSelectionForm = MyProject.Forms.DataSelectionForm
+        selection.Show()
+        selection.dataFromPositiveSegments = New String(1, 4) {}
+        Assert.Equal({"Woups"}, DialogsDuring(Sub() selection.processUserSelection(5)))
+        Assert.True(selection.IsDisposed)
+        ' A text file that cannot be written.
+        MyProject.Forms.StartForm.cbToTxt.Checked = True
+        selection = MyProject.Forms.DataSelectionForm
+        selection.Show()
+        selection.dataFromPositiveSegments = New String(1, 4) {}
+        selection.sfdSaveToText.FileName = "/proc/rows.txt"
+        Assert.Equal({"Save Text file as:", "Woups"}, DialogsDuring(Sub() selection.processUserSelection(0)))
+    End Sub
+
     <Fact>
     Public Sub PopUpSplitsEachRowIntoFiveLevels()
         MyProject.Forms.DataSelectionForm.dataFromPositiveSegments = New String(,) {{"a\b\c\d\e\f\"}, {"x\\z\"}, {Nothing}}
