@@ -129,27 +129,27 @@ Public Class DataSelectionForm
     End Sub
     ''' <summary>
     ''' selectedIndex must be a row of dataFromPositiveSegments, from 0 to previewLimit. Columns 1
-    ''' to 3 of that row supply the ID, class and content to match. An index out of range lands in
-    ''' the catch below.
+    ''' to 3 of that row supply the tag type, attribute and attribute value to match. An index out
+    ''' of range lands in the catch below.
     ''' </summary>
     Public Sub processUserSelection(ByVal selectedIndex As Integer)
-        'This sub will receive the selected index from the popup, and will extract the tagID and the class from the selected segment
+        'This sub will receive the selected index from the popup, and will extract the tag type and the attribute from the selected segment
         'and will filter the remaining segments in order to retrieve the data from these similar segments
         Dim botOperate As New BotOperations
-        Dim tagID As String = ""                'Contains the selected segment tagID
-        Dim tagClass As String = ""             'Contains the selected segment tagClass
-        Dim tagContentToLookFor As String = ""  'Contains the needed tag content 
+        Dim tagType As String = ""              'Contains the selected segment tag type
+        Dim tagAttribute As String = ""         'Contains the selected segment attribute
+        Dim tagAttributeValue As String = ""    'Contains the needed attribute value
         Dim finalSegmentsCounter As Integer = 0 'Contains the number of data segments
         Try
 
             'Setting the data obtained from the selected row
-            tagID = dataFromPositiveSegments(selectedIndex, 1)
-            tagClass = dataFromPositiveSegments(selectedIndex, 2)
-            tagContentToLookFor = dataFromPositiveSegments(selectedIndex, 3)
+            tagType = dataFromPositiveSegments(selectedIndex, 1)
+            tagAttribute = dataFromPositiveSegments(selectedIndex, 2)
+            tagAttributeValue = dataFromPositiveSegments(selectedIndex, 3)
 
             'Finding the needed data from the parent segments
             ReDim finalSegments(totalNumberOfSegments)
-            finalSegmentsCounter = botOperate.finalSegmentsSelector(primarySegments, finalSegments, tagID, tagClass, tagContentToLookFor, totalNumberOfSegments)
+            finalSegmentsCounter = botOperate.finalSegmentsSelector(primarySegments, finalSegments, tagType, tagAttribute, tagAttributeValue, totalNumberOfSegments)
 
             'Retrieving the final data from the final segments
             ReDim dataFromFinalSegments(finalSegmentsCounter)
