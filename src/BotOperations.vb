@@ -73,12 +73,12 @@ Public Class BotOperations
         Dim cptDepth, cptSegment, nextMatch As Integer
         nextMatch = -1
         cptDepth = -1
-        Dim lineCounter(50) As Integer
+        Dim segmentRowAtDepth(50) As Integer
         Dim expresion As Match
-        Dim caching As StringReader
-        caching = New StringReader(sourceCode)
+        Dim SRL As StringReader
+        SRL = New StringReader(sourceCode)
         Dim testLine As String = ""
-        testLine = caching.ReadLine()
+        testLine = SRL.ReadLine()
 
         While (Not testLine Is Nothing)
 
@@ -87,11 +87,10 @@ Public Class BotOperations
             If testLine.IndexOf("<table") <> -1 Or testLine.IndexOf("<div") <> -1 Or testLine.IndexOf("<ul") <> -1 Or testLine.IndexOf("<ol") <> -1 Then
 
                 ' The array is full when the next depth equals its length. The 51 slots of
-                ' lineCounter(50) grow to 102, indexes 0 to 101.
-                If lineCounter.Length = cptDepth + 1 Then
+                ' segmentRowAtDepth(50) grow to 102, indexes 0 to 101.
+                If segmentRowAtDepth.Length = cptDepth + 1 Then
 
-                    Dim oldCR As Integer = lineCounter.Length
-                    ReDim Preserve lineCounter(oldCR + 50)
+                    ReDim Preserve segmentRowAtDepth(segmentRowAtDepth.Length + 50)
 
                 End If
 
@@ -99,8 +98,8 @@ Public Class BotOperations
 
                     cptDepth = cptDepth + 1
                     nextMatch = nextMatch + 1
-                    ' lineCounter maps each open nesting depth to the segment row it writes into.
-                    lineCounter(cptDepth) = nextMatch
+                    ' Each open nesting depth maps to the segment row it writes into.
+                    segmentRowAtDepth(cptDepth) = nextMatch
 
                 Else
 
@@ -162,7 +161,7 @@ Public Class BotOperations
 
                 For cptSegment = 0 To cptDepth
 
-                    segmentArray(lineCounter(cptSegment), 0) = segmentArray(lineCounter(cptSegment), 0) & testLine & vbCrLf
+                    segmentArray(segmentRowAtDepth(cptSegment), 0) = segmentArray(segmentRowAtDepth(cptSegment), 0) & testLine & vbCrLf
 
                 Next
 
@@ -178,7 +177,7 @@ Public Class BotOperations
             End If
 
 
-            testLine = caching.ReadLine()
+            testLine = SRL.ReadLine()
 
         End While
 
