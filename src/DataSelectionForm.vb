@@ -50,11 +50,11 @@ Public Class DataSelectionForm
         Dim segmentationIndicator As Integer = 0
         Dim numberOfBrackets As Integer = 0
         Dim numberOfTags As Integer = 0
-        Dim currentString As Char
+        Dim currentCharacter As Char
         'Getting the total number of divisions in order to initialize the primary segments array
-        For Each currentString In sourceCode
+        For Each currentCharacter In sourceCode
             ' Every "<" is counted, so a page with "<p>hi</p>" gives 2 brackets and 1 tag.
-            If currentString = "<" Then
+            If currentCharacter = "<" Then
                 numberOfBrackets += 1
             End If
         Next
