@@ -206,9 +206,9 @@ Public Class DataSelectionForm
                     CouldNotOpenException = False
                     Try
                         'We open a file in read mode to try to see whether the file exists or no
-                        FileOpen(1, sfdSaveToExcel.FileName, OpenMode.Input, OpenAccess.Default, OpenShare.Default, -1)
+                        FileOpen(1, sfdSaveToExcel.FileName, OpenMode.Input)
                         'If FileOpened we close the file so that the user cans easily read it
-                        FileClose({1})
+                        FileClose(1)
 
 
                     Catch exFileNotFound As System.IO.FileNotFoundException
