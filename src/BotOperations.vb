@@ -94,18 +94,10 @@ Public Class BotOperations
 
                 End If
 
-                If cptDepth > -2 Then
-
-                    cptDepth = cptDepth + 1
-                    nextMatch = nextMatch + 1
-                    ' Each open nesting depth maps to the segment row it writes into.
-                    segmentRowAtDepth(cptDepth) = nextMatch
-
-                Else
-
-                    cptDepth = cptDepth + 1
-
-                End If
+                cptDepth = cptDepth + 1
+                nextMatch = nextMatch + 1
+                ' Each open nesting depth maps to the segment row it writes into.
+                segmentRowAtDepth(cptDepth) = nextMatch
 
                 If testLine.IndexOf("<table") <> -1 Then
 
